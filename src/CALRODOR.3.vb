@@ -128,10 +128,10 @@ Partial Public Class CALRODOR
                 End If
 
                 ' These comparisons turn the padded string back into a number. Subtracting 12
-                ' stores a plain number, so the pad is lost: 13:05:09 becomes "1:05:09 PM", while
-                ' 09:05:09 stays "09:05:09 AM" and 00:05:09 becomes "12:05:09 AM".
+                ' gives a plain number, so it is padded again: 13:05:09 becomes "01:05:09 PM",
+                ' while 09:05:09 stays "09:05:09 AM" and 00:05:09 becomes "12:05:09 AM".
                 If sHour > 12 Then
-                    sHour = sHour - 12
+                    sHour = Format(sHour - 12, "00")
                     sHalf = "PM"
                 ElseIf sHour = 12 Then
                     sHalf = "PM"
