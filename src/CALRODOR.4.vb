@@ -104,7 +104,7 @@ Partial Public Class CALRODOR
         ' Opening a file never sets return_value. A file-only alarm shows no alert and plays no
         ' fade.
         If FileOn And FileFile.Length > 0 Then
-            Diagnostics.Process.Start(FileFile)
+            Desktop.Open(FileFile)
         End If
 
         ' SelectedIndex is -1 when nothing is chosen. The upper bound keeps the index inside
@@ -358,7 +358,7 @@ Partial Public Class CALRODOR
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Diagnostics.Process.Start("http://www.garvitor.com/alarm")
+        Desktop.Open("http://www.garvitor.com/alarm")
     End Sub
 
     Private Sub GroupBox3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox3.Enter
