@@ -40,7 +40,7 @@ Public Class AlarmTests
     <InlineData(0)>
     <InlineData(12)>
     <InlineData(13)>
-    Public Sub FixedTimesMatchTheClockIn12HourForm(ByVal hour As Integer)
+    Public Sub FixedAndExtraTimesMatchTheClockIn12HourForm(ByVal hour As Integer)
         Dim clock = Started()
         Dim now = ClockAt(hour)
         Todays(clock, "SoundCheck").Checked = True
@@ -48,32 +48,17 @@ Public Class AlarmTests
         Todays(clock, "Time2").Time = now.Replace("AM", "XM").Replace("PM", "AM").Replace("XM", "PM")
         Todays(clock, "AlarmCheck2").Checked = True
         Todays(clock, "Time1").Time = now
-
-        Raise(clock.Timer1, "OnTick", EventArgs.Empty)
-        Assert.Equal(0L, clock.strm(0))
-        Todays(clock, "AlarmCheck1").Checked = True
-        Raise(clock.Timer1, "OnTick", EventArgs.Empty)
-
-        Assert.NotEqual(0L, clock.strm(0))
-    End Sub
-
-    <Theory>
-    <InlineData(0)>
-    <InlineData(12)>
-    <InlineData(13)>
-    Public Sub ExtraTimesMatchTheClockIn12HourForm(ByVal hour As Integer)
-        Dim clock = Started()
-        Dim now = ClockAt(hour)
-        Todays(clock, "SoundCheck").Checked = True
-        Todays(clock, "SoundSelect").SelectedIndex = 0
         Todays(clock, "Times").Items.Add(now)
 
         Raise(clock.Timer1, "OnTick", EventArgs.Empty)
         Assert.Equal(0L, clock.strm(0))
         Todays(clock, "AdditionalCheck").Checked = True
         Raise(clock.Timer1, "OnTick", EventArgs.Empty)
-
         Assert.NotEqual(0L, clock.strm(0))
+        Todays(clock, "AlarmCheck1").Checked = True
+        Raise(clock.Timer1, "OnTick", EventArgs.Empty)
+
+        Assert.NotEqual(0L, clock.strm(1))
     End Sub
 
     <Fact>

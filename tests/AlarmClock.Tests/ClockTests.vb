@@ -34,10 +34,8 @@ Public Class ClockTests
         Dim clock = Started(Disc("Bell.wav", "Bell.wav"))
         clock.TabControl1.SelectedIndex = 0
 
-        clock.MonAudioCheck.Checked = True
-        clock.MonFileCheck.Checked = True
-        clock.MonSoundCheck.Checked = True
-        clock.MonCdCheck.Checked = True
+        Dim boxes = {clock.MonAudioCheck, clock.MonFileCheck, clock.MonSoundCheck, clock.MonCdCheck}
+        Array.ForEach(boxes, Sub(box) box.Checked = True)
         Assert.True(clock.MonAudioText.Enabled And clock.MonAudioBrowseButton.Enabled And clock.MonFileText.Enabled And clock.MonFileBrowseButton.Enabled)
         Assert.True(clock.MonSoundSelect.Enabled And clock.MonCdTrack.Enabled And clock.MonCdLabel.Enabled)
         Assert.Equal(2D, clock.MonCdTrack.Maximum)
@@ -45,10 +43,7 @@ Public Class ClockTests
         Answered("Open", Sub() clock.MonAudioBrowseButton.PerformClick(), chime)
         Assert.Equal(chime, clock.MonAudioText.Text)
 
-        clock.MonAudioCheck.Checked = False
-        clock.MonFileCheck.Checked = False
-        clock.MonSoundCheck.Checked = False
-        clock.MonCdCheck.Checked = False
+        Array.ForEach(boxes, Sub(box) box.Checked = False)
         Assert.False(clock.MonAudioText.Enabled Or clock.MonAudioBrowseButton.Enabled Or clock.MonFileText.Enabled Or clock.MonFileBrowseButton.Enabled)
         Assert.False(clock.MonSoundSelect.Enabled Or clock.MonCdTrack.Enabled Or clock.MonCdLabel.Enabled)
     End Sub
