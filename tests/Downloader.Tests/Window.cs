@@ -7,8 +7,9 @@ using System.Threading;
 using System.Windows.Forms;
 
 /// <summary>
-/// The downloader's window on a thread running its message loop, as the program runs it, with the spotDL stand-in installed where the program looks for it and the taskkill
-/// stand-in on the PATH. The test profile (see the runsettings) starts with FFmpeg prepared
+/// The downloader's window on a thread running its message loop, as the program runs it, with
+/// the spotDL stand-in installed where the program looks for it and the taskkill stand-in on the
+/// PATH. The test profile (see the runsettings) starts with FFmpeg prepared
 /// unless asked otherwise, and without Deno.
 /// </summary>
 sealed class Window : IDisposable
@@ -63,7 +64,7 @@ sealed class Window : IDisposable
     /// </summary>
     public void Catalogue(params string[] lines)
     {
-        string file = Path.Combine(Destination + ".tsv");
+        string file = Destination + ".tsv";
         File.WriteAllLines(file, File.ReadAllLines(Path.Combine(Stubs, "spotdl", "catalogue.tsv")).Concat(lines));
         Environment.SetEnvironmentVariable("SPOTDL_CATALOGUE", file);
     }
