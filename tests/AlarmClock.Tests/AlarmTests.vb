@@ -114,9 +114,9 @@ Public Class AlarmTests
 
         alert.SnoozeButton.PerformClick()
         Assert.True(alert.DisableSnoozeButton.Visible)
-        Do While alert.Timer2.Enabled
-            Raise(alert.Timer2, "OnTick", EventArgs.Empty)
-        Loop
+        For tick = 1 To 100
+            If alert.Timer2.Enabled Then Raise(alert.Timer2, "OnTick", EventArgs.Empty)
+        Next
         Assert.True(alert.Visible)
         Assert.All(clock.strm, Sub(handle) Assert.Equal(0L, handle))
         For tick = 1 To 11
