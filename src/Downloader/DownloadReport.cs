@@ -12,8 +12,8 @@ using System.Text.RegularExpressions;
 internal sealed class DownloadReport
 {
     /// <summary>
-    /// A word, so song lines such as Downloaded "Denon - …" are counted before they are read as a
-    /// hint.
+    /// Deno as a word. Song lines are counted first and never read as a hint, whatever their
+    /// names.
     /// </summary>
     static readonly Regex Deno = new Regex(@"\bdeno\b", RegexOptions.CultureInvariant | RegexOptions.IgnoreCase);
     /// <summary>

@@ -94,37 +94,39 @@ Namespace Un4seen.Bass.AddOn.Cd
 
     Public NotInheritable Class BassCd
         ''' <summary>
-        ''' The disc's tracks, or Nothing when there is no drive.
+        ''' The tracks of the disc in the drive, or Nothing when there is no such drive.
         ''' </summary>
-        Private Shared Function Tracks() As String()
+        Private Shared Function Tracks(ByVal drive As Integer) As String()
             Dim folder As String = Environment.GetEnvironmentVariable("BASS_CD_FOLDER")
-            If String.IsNullOrEmpty(folder) OrElse Not Directory.Exists(folder) Then Return Nothing
+            If drive <> 0 OrElse String.IsNullOrEmpty(folder) OrElse Not Directory.Exists(folder) Then Return Nothing
             Dim files As String() = Array.FindAll(Directory.GetFiles(folder), AddressOf Bass.IsAudio)
             Array.Sort(files, StringComparer.Ordinal)
             Return files
         End Function
 
         Public Shared Function BASS_CD_GetDriveCount() As Integer
-            Return If(Tracks() Is Nothing, 0, 1)
+            Return If(Tracks(0) Is Nothing, 0, 1)
         End Function
 
         Public Shared Function BASS_CD_IsReady(ByVal drive As Integer) As Boolean
-            Return drive = 0 AndAlso Tracks() IsNot Nothing
+            Return Tracks(drive) IsNot Nothing
         End Function
 
         ''' <summary>
         ''' Returns -1 for a drive that is not ready.
         ''' </summary>
         Public Shared Function BASS_CD_GetTracks(ByVal drive As Integer) As Integer
-            Return If(BASS_CD_IsReady(drive), Tracks().Length, -1)
+            Dim disc As String() = Tracks(drive)
+            Return If(disc Is Nothing, -1, disc.Length)
         End Function
 
         ''' <summary>
         ''' Opens track 0, 1, … of the drive like a file, or returns 0.
         ''' </summary>
         Public Shared Function BASS_CD_StreamCreate(ByVal drive As Integer, ByVal track As Integer, ByVal flags As BASSFlag) As Integer
-            If track < 0 OrElse track >= BASS_CD_GetTracks(drive) Then Return 0
-            Return Bass.BASS_StreamCreateFile(Tracks()(track), 0, 0, flags)
+            Dim disc As String() = Tracks(drive)
+            If disc Is Nothing OrElse track < 0 OrElse track >= disc.Length Then Return 0
+            Return Bass.BASS_StreamCreateFile(disc(track), 0, 0, flags)
         End Function
     End Class
 End Namespace
