@@ -73,16 +73,22 @@ public class StationTests
         using (var window = new Window())
         {
             window.Do(() => window.Field<Button>("browse").PerformClick());
-            Func<TreeView> tree = () => window.Get(() => Application.OpenForms.Cast<Form>().Where(form => form.Text == "Browse For Folder").Select(dialog => dialog.Controls.OfType<TreeView>().First()).FirstOrDefault(folders => folders.SelectedNode != null));
-            for (int wait = 0; wait < 100 && tree() == null; wait++) Thread.Sleep(100);
-            window.Get(delegate
+            // The dialog walks its tree to the starting folder on its own time, so Rock is chosen
+            // again until the selection holds, and OK is pressed once it does.
+            Func<bool> chosen = () => window.Get(delegate
             {
-                var folders = tree();
+                var folders = Application.OpenForms.Cast<Form>().Where(form => form.Text == "Browse For Folder").Select(dialog => dialog.Controls.OfType<TreeView>().First()).FirstOrDefault(found => found.SelectedNode != null);
+                if (folders == null) return false;
+                if (folders.SelectedNode.Text == "Rock")
+                {
+                    folders.FindForm().Controls.OfType<Button>().First(button => button.Text == "OK").PerformClick();
+                    return true;
+                }
                 folders.SelectedNode.Expand();
-                folders.SelectedNode = folders.SelectedNode.Nodes.Cast<TreeNode>().First(node => node.Text == "Rock");
-                folders.FindForm().Controls.OfType<Button>().First(button => button.Text == "OK").PerformClick();
-                return 0;
+                folders.SelectedNode = folders.SelectedNode.Nodes.Cast<TreeNode>().FirstOrDefault(node => node.Text == "Rock") ?? folders.SelectedNode;
+                return false;
             });
+            for (int wait = 0; wait < 100 && !chosen(); wait++) Thread.Sleep(200);
 
             Assert.Equal(Path.Combine(music, "Rock"), window.Text("folder"));
         }
