@@ -155,6 +155,7 @@ Partial Public Class CALRODOR
             Me.ShowInTaskbar = True
             TrayIcon.Visible = False
             WindowFocus.SetForegroundWindow(Me.Handle)
+            Alert.WindowState = FormWindowState.Normal
             Alert.Show()
         End If
     End Sub
@@ -229,6 +230,7 @@ Partial Public Class CALRODOR
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        TrayIcon.Visible = False
         Me.Close()
     End Sub
 

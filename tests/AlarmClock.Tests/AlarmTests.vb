@@ -27,6 +27,7 @@ Public Class AlarmTests
         Assert.Equal("", Written(ran))
         Assert.True(clock.ShowInTaskbar)
         Assert.True(My.MyProject.Forms.Alert.Visible)
+        Assert.Equal(FormWindowState.Normal, My.MyProject.Forms.Alert.WindowState)
         report = Heard(Sub()
                            For tick = 1 To 10
                                Raise(clock.Timer2, "OnTick", EventArgs.Empty)
