@@ -74,18 +74,19 @@ public class StationTests
         {
             window.Do(() => window.Field<Button>("browse").PerformClick());
             // The dialog walks its tree to the starting folder on its own time, so Rock is chosen
-            // again until the selection holds, and OK is pressed once it does.
+            // again until the selection holds, and OK is pressed until the dialog's end has set the folder.
             Func<bool> chosen = () => window.Get(delegate
             {
+                if (window.Field<TextBox>("folder").Text == Path.Combine(music, "Rock")) return true;
                 var folders = Application.OpenForms.Cast<Form>().Where(form => form.Text == "Browse For Folder").Select(dialog => dialog.Controls.OfType<TreeView>().First()).FirstOrDefault(found => found.SelectedNode != null);
                 if (folders == null) return false;
                 if (folders.SelectedNode.Text == "Rock")
-                {
                     folders.FindForm().Controls.OfType<Button>().First(button => button.Text == "OK").PerformClick();
-                    return true;
+                else
+                {
+                    folders.SelectedNode.Expand();
+                    folders.SelectedNode = folders.SelectedNode.Nodes.Cast<TreeNode>().FirstOrDefault(node => node.Text == "Rock") ?? folders.SelectedNode;
                 }
-                folders.SelectedNode.Expand();
-                folders.SelectedNode = folders.SelectedNode.Nodes.Cast<TreeNode>().FirstOrDefault(node => node.Text == "Rock") ?? folders.SelectedNode;
                 return false;
             });
             for (int wait = 0; wait < 100 && !chosen(); wait++) Thread.Sleep(200);
