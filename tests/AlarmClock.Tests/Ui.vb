@@ -60,11 +60,12 @@ Module Ui
     End Function
 
     ''' <summary>
-    ''' Minimises the window and lets the window manager's answer arrive.
+    ''' Lets the window manager take the shown window in, minimises it and lets the answer arrive.
+    ''' Under Mono a window minimised before it has been taken in comes back Normal.
     ''' </summary>
     Sub Minimise(ByVal clock As CALRODOR)
-        clock.WindowState = FormWindowState.Minimized
-        For pass = 1 To 5
+        For pass = 1 To 15
+            If pass = 11 Then clock.WindowState = FormWindowState.Minimized
             Application.DoEvents()
             Threading.Thread.Sleep(50)
         Next
