@@ -68,8 +68,8 @@ public class StationTests
     [Fact]
     public void ChooseFolderSetsTheDestination()
     {
-        string music = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyMusic), "CALRODOR");
-        Directory.CreateDirectory(Path.Combine(music, "Rock"));
+        string rock = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyMusic), "CALRODOR", "Rock");
+        Directory.CreateDirectory(rock);
         using (var window = new Window())
         {
             window.Do(() => window.Field<Button>("browse").PerformClick());
@@ -77,7 +77,7 @@ public class StationTests
             // again until the selection holds, and OK is pressed until the dialog's end has set the folder.
             Func<bool> chosen = () => window.Get(delegate
             {
-                if (window.Field<TextBox>("folder").Text == Path.Combine(music, "Rock")) return true;
+                if (window.Field<TextBox>("folder").Text == rock) return true;
                 var folders = Application.OpenForms.Cast<Form>().Where(form => form.Text == "Browse For Folder").Select(dialog => dialog.Controls.OfType<TreeView>().First()).FirstOrDefault(found => found.SelectedNode != null);
                 if (folders == null) return false;
                 if (folders.SelectedNode.Text == "Rock")
@@ -91,7 +91,7 @@ public class StationTests
             });
             for (int wait = 0; wait < 100 && !chosen(); wait++) Thread.Sleep(200);
 
-            Assert.Equal(Path.Combine(music, "Rock"), window.Text("folder"));
+            Assert.Equal(rock, window.Text("folder"));
         }
     }
 
