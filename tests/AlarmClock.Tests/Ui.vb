@@ -60,14 +60,16 @@ Module Ui
     End Function
 
     ''' <summary>
-    ''' Lets the window manager take the shown window in, minimises it and lets the answer arrive.
+    ''' Lets the window manager take the shown window in, minimises it and waits up to five seconds
+    ''' for the answer to reach the program, asking again each second on a slow display.
     ''' Under Mono a window minimised before it has been taken in comes back Normal.
     ''' </summary>
     Sub Minimise(ByVal clock As CALRODOR)
-        For pass = 1 To 15
-            If pass = 11 Then clock.WindowState = FormWindowState.Minimized
+        For pass = 1 To 110
+            If pass Mod 20 = 11 Then clock.WindowState = FormWindowState.Minimized
             Application.DoEvents()
             Threading.Thread.Sleep(50)
+            If pass >= 15 AndAlso Not clock.ShowInTaskbar Then Exit Sub
         Next
     End Sub
 
