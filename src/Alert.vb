@@ -62,7 +62,7 @@ Public Class Alert
     ''' </summary>
     Private Sub DisableAlarm()
         'this is really a separate method to handle the alarm closing
-        'set the tag property to the volume multiplied by 100 (which will be devided by 100 when in use - this way decimals can be utilized
+        'set the tag property to the volume multiplied by 100, the 0 to 10000 scale BASS is set to at load, so it is used as it is
         Timer2.Tag = CALRODOR.VolumeSlider.Tag * 100
         'disable the volume adjuster for regulated close
         CALRODOR.Timer2.Enabled = False
@@ -171,7 +171,7 @@ Public Class Alert
                 BASS_ChannelSetAttributes(volume, 0, CInt(Timer2.Tag), -101)
             End If
         Next
-        'tag will be / 100 when used to compensate for using decimals
+        'tag is already on the 0 to 10000 volume scale, so it is not divided when used
         Timer2.Tag -= max(10, Timer2.Tag * 0.2)
         If Timer2.Tag <= 0 Then
             'make sure we actually turn it off

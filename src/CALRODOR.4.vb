@@ -169,17 +169,17 @@ Partial Public Class CALRODOR
         ' Tag is an Object. An unset tag is treated as level 0.
         If VolumeSlider.Tag = Nothing Then VolumeSlider.Tag = 0
         Dim i As Integer
-        ' With zero seconds the step below would divide by zero, so this branch returns before
-        ' reaching it and only looks at the first slot.
+        ' With zero seconds the step below would divide by zero, so this branch sets every live
+        ' slot to the chosen level, records it in Tag and stops the fade before reaching it.
         If FadeSeconds.Value <= 0 Then
             For Each i In strm
                 If i Then
                     Bass.BASS_ChannelSetAttributes(i, 0, VolumeSlider.Value * 100, -101)
-                    Exit Sub
-                Else
-                    Exit Sub
                 End If
             Next
+            Timer2.Enabled = False
+            VolumeSlider.Tag = VolumeSlider.Value
+            Exit Sub
         End If
         For Each i In strm
             Bass.BASS_ChannelSetAttributes(i, 0, VolumeSlider.Tag * 100, -101)

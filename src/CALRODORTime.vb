@@ -8,7 +8,7 @@ Public Class CALRODORTime
     Private Sub Box_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinuteText.Click, SecondText.Click, HourText.Click
         ' Late-bound call on sender, so it relies on Option Strict being off.
         sender.SelectionStart = 0
-        sender.SelectionLength = HourText.TextLength
+        sender.SelectionLength = sender.TextLength
     End Sub
 
     Private Sub HourText_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles HourText.KeyDown
@@ -269,9 +269,8 @@ Public Class CALRODORTime
             If HourText.Focused Then
                 'The Hour box is focused, increment that box
                 If HourText.Text = "" Then
-                    HourText.Text = 0
-                End If
-                If HourText.Text < 12 Then
+                    HourText.Text = "01"
+                ElseIf HourText.Text < 12 Then
                     HourText.Text = HourText.Text + 1
                 End If
                 'if there it less than two digits then add a 0.......

@@ -142,10 +142,9 @@ Module Ini_Handler
             CALRODOR.MonSoundCheck.Checked = nav.SelectSingleNode("/CALRODOR/Days/Monday/Actions/Sound/Enabled").Value = "True"
 
             ' WriteSettings stores -1 when no sound is selected. The digit-only pattern rejects
-            ' "-1", so that case leaves the selection as it is. Any index that passes must still
-            ' be below the number of titles loaded from sounds.xml, which is why sounds.xml is
-            ' read first.
-            If Text.RegularExpressions.Regex.IsMatch(nav.SelectSingleNode("/CALRODOR/Days/Monday/Actions/Sound/Index").Value, "^[0-9]+$") Then
+            ' "-1", so that case leaves the selection as it is. An index at or past the number of
+            ' titles loaded from sounds.xml, which is why sounds.xml is read first, leaves it too.
+            If Text.RegularExpressions.Regex.IsMatch(nav.SelectSingleNode("/CALRODOR/Days/Monday/Actions/Sound/Index").Value, "^[0-9]+$") AndAlso nav.SelectSingleNode("/CALRODOR/Days/Monday/Actions/Sound/Index").ValueAsInt < CALRODOR.MonSoundSelect.Items.Count Then
                 CALRODOR.MonSoundSelect.SelectedIndex = nav.SelectSingleNode("/CALRODOR/Days/Monday/Actions/Sound/Index").ValueAsInt
             End If
 
@@ -182,7 +181,7 @@ Module Ini_Handler
             CALRODOR.TuesFileText.Text = nav.SelectSingleNode("/CALRODOR/Days/Tuesday/Actions/File/File").Value
             CALRODOR.TuesSoundCheck.Checked = nav.SelectSingleNode("/CALRODOR/Days/Tuesday/Actions/Sound/Enabled").Value = "True"
 
-            If Text.RegularExpressions.Regex.IsMatch(nav.SelectSingleNode("/CALRODOR/Days/Tuesday/Actions/Sound/Index").Value, "^[0-9]+$") Then
+            If Text.RegularExpressions.Regex.IsMatch(nav.SelectSingleNode("/CALRODOR/Days/Tuesday/Actions/Sound/Index").Value, "^[0-9]+$") AndAlso nav.SelectSingleNode("/CALRODOR/Days/Tuesday/Actions/Sound/Index").ValueAsInt < CALRODOR.TuesSoundSelect.Items.Count Then
                 CALRODOR.TuesSoundSelect.SelectedIndex = nav.SelectSingleNode("/CALRODOR/Days/Tuesday/Actions/Sound/Index").ValueAsInt
             End If
 
@@ -216,7 +215,7 @@ Module Ini_Handler
             CALRODOR.WedFileText.Text = nav.SelectSingleNode("/CALRODOR/Days/Wednesday/Actions/File/File").Value
             CALRODOR.WedSoundCheck.Checked = nav.SelectSingleNode("/CALRODOR/Days/Wednesday/Actions/Sound/Enabled").Value = "True"
 
-            If Text.RegularExpressions.Regex.IsMatch(nav.SelectSingleNode("/CALRODOR/Days/Wednesday/Actions/Sound/Index").Value, "^[0-9]+$") Then
+            If Text.RegularExpressions.Regex.IsMatch(nav.SelectSingleNode("/CALRODOR/Days/Wednesday/Actions/Sound/Index").Value, "^[0-9]+$") AndAlso nav.SelectSingleNode("/CALRODOR/Days/Wednesday/Actions/Sound/Index").ValueAsInt < CALRODOR.WedSoundSelect.Items.Count Then
                 CALRODOR.WedSoundSelect.SelectedIndex = nav.SelectSingleNode("/CALRODOR/Days/Wednesday/Actions/Sound/Index").ValueAsInt
             End If
 
@@ -249,7 +248,7 @@ Module Ini_Handler
             CALRODOR.ThursFileText.Text = nav.SelectSingleNode("/CALRODOR/Days/Thursday/Actions/File/File").Value
             CALRODOR.ThursSoundCheck.Checked = nav.SelectSingleNode("/CALRODOR/Days/Thursday/Actions/Sound/Enabled").Value = "True"
 
-            If Text.RegularExpressions.Regex.IsMatch(nav.SelectSingleNode("/CALRODOR/Days/Thursday/Actions/Sound/Index").Value, "^[0-9]+$") Then
+            If Text.RegularExpressions.Regex.IsMatch(nav.SelectSingleNode("/CALRODOR/Days/Thursday/Actions/Sound/Index").Value, "^[0-9]+$") AndAlso nav.SelectSingleNode("/CALRODOR/Days/Thursday/Actions/Sound/Index").ValueAsInt < CALRODOR.ThursSoundSelect.Items.Count Then
                 CALRODOR.ThursSoundSelect.SelectedIndex = nav.SelectSingleNode("/CALRODOR/Days/Thursday/Actions/Sound/Index").ValueAsInt
             End If
 
@@ -282,7 +281,7 @@ Module Ini_Handler
             CALRODOR.FriFileText.Text = nav.SelectSingleNode("/CALRODOR/Days/Friday/Actions/File/File").Value
             CALRODOR.FriSoundCheck.Checked = nav.SelectSingleNode("/CALRODOR/Days/Friday/Actions/Sound/Enabled").Value = "True"
 
-            If Text.RegularExpressions.Regex.IsMatch(nav.SelectSingleNode("/CALRODOR/Days/Friday/Actions/Sound/Index").Value, "^[0-9]+$") Then
+            If Text.RegularExpressions.Regex.IsMatch(nav.SelectSingleNode("/CALRODOR/Days/Friday/Actions/Sound/Index").Value, "^[0-9]+$") AndAlso nav.SelectSingleNode("/CALRODOR/Days/Friday/Actions/Sound/Index").ValueAsInt < CALRODOR.FriSoundSelect.Items.Count Then
                 CALRODOR.FriSoundSelect.SelectedIndex = nav.SelectSingleNode("/CALRODOR/Days/Friday/Actions/Sound/Index").ValueAsInt
             End If
 
@@ -315,7 +314,7 @@ Module Ini_Handler
             CALRODOR.SatFileText.Text = nav.SelectSingleNode("/CALRODOR/Days/Saturday/Actions/File/File").Value
             CALRODOR.SatSoundCheck.Checked = nav.SelectSingleNode("/CALRODOR/Days/Saturday/Actions/Sound/Enabled").Value = "True"
 
-            If Text.RegularExpressions.Regex.IsMatch(nav.SelectSingleNode("/CALRODOR/Days/Saturday/Actions/Sound/Index").Value, "^[0-9]+$") Then
+            If Text.RegularExpressions.Regex.IsMatch(nav.SelectSingleNode("/CALRODOR/Days/Saturday/Actions/Sound/Index").Value, "^[0-9]+$") AndAlso nav.SelectSingleNode("/CALRODOR/Days/Saturday/Actions/Sound/Index").ValueAsInt < CALRODOR.SatSoundSelect.Items.Count Then
                 CALRODOR.SatSoundSelect.SelectedIndex = nav.SelectSingleNode("/CALRODOR/Days/Saturday/Actions/Sound/Index").ValueAsInt
             End If
 
@@ -348,7 +347,7 @@ Module Ini_Handler
             CALRODOR.SunFileText.Text = nav.SelectSingleNode("/CALRODOR/Days/Sunday/Actions/File/File").Value
             CALRODOR.SunSoundCheck.Checked = nav.SelectSingleNode("/CALRODOR/Days/Sunday/Actions/Sound/Enabled").Value = "True"
 
-            If Text.RegularExpressions.Regex.IsMatch(nav.SelectSingleNode("/CALRODOR/Days/Sunday/Actions/Sound/Index").Value, "^[0-9]+$") Then
+            If Text.RegularExpressions.Regex.IsMatch(nav.SelectSingleNode("/CALRODOR/Days/Sunday/Actions/Sound/Index").Value, "^[0-9]+$") AndAlso nav.SelectSingleNode("/CALRODOR/Days/Sunday/Actions/Sound/Index").ValueAsInt < CALRODOR.SunSoundSelect.Items.Count Then
                 CALRODOR.SunSoundSelect.SelectedIndex = nav.SelectSingleNode("/CALRODOR/Days/Sunday/Actions/Sound/Index").ValueAsInt
             End If
         End If

@@ -37,6 +37,29 @@ Public Class AlarmTests
         Assert.False(clock.Timer2.Enabled)
     End Sub
 
+    <Fact>
+    Public Sub AFadeOfZeroSecondsSetsEverySoundToTheLevelAtOnce()
+        Dim clock = Started()
+        clock.FadeCheck.Checked = True
+        clock.FadeSeconds.Value = 0
+        Todays(clock, "AudioCheck").Checked = True
+        Todays(clock, "AudioText").Text = Path.Combine(Application.StartupPath, "Sounds", "Chime.wav")
+        Todays(clock, "SoundCheck").Checked = True
+        Todays(clock, "SoundSelect").SelectedIndex = 0
+        clock.TestButton.PerformClick()
+
+        Dim report = Heard(Sub() Raise(clock.Timer2, "OnTick", EventArgs.Empty))
+
+        Assert.Contains("stream " & clock.strm(0) & " volume 10000 of 10000", report)
+        Assert.Contains("stream " & clock.strm(1) & " volume 10000 of 10000", report)
+        Assert.False(clock.Timer2.Enabled)
+        report = Heard(Sub()
+                           My.MyProject.Forms.Alert.DisableButton.PerformClick()
+                           Raise(My.MyProject.Forms.Alert.Timer2, "OnTick", EventArgs.Empty)
+                       End Sub)
+        Assert.Contains("volume 10000 of 10000", report)
+    End Sub
+
     <Theory>
     <InlineData(0)>
     <InlineData(12)>

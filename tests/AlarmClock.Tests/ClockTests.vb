@@ -127,10 +127,12 @@ Public Class ClockTests
         Dim settings = Path.Combine(Application.StartupPath, "settings.xml")
         Dim clock = Started()
         clock.MonSoundSelect.SelectedIndex = 1
+        clock.TuesSoundSelect.SelectedIndex = 2
+        clock.SunTime1.Time = "06:30:00 AM"
         clock.SaveButton.PerformClick()
         Dim xml = File.ReadAllText(settings)
         xml = xml.Replace("<Volume>100</Volume>", "<Volume>300</Volume>").Replace("<SnoozeMinutes>10</SnoozeMinutes>", "<SnoozeMinutes>ten</SnoozeMinutes>")
-        xml = xml.Replace("<Track>1</Track>", "<Track>500</Track>").Replace("<Index>1</Index>", "<Index>-1</Index>")
+        xml = xml.Replace("<Track>1</Track>", "<Track>500</Track>").Replace("<Index>1</Index>", "<Index>-1</Index>").Replace("<Index>2</Index>", "<Index>3</Index>")
         File.WriteAllText(settings, xml)
 
         clock = Reopened()
@@ -140,6 +142,8 @@ Public Class ClockTests
         Assert.Equal(10D, My.MyProject.Forms.Alert.SnoozeMinutes.Value)
         Assert.Equal(1D, clock.MonCdTrack.Value)
         Assert.Equal(-1, clock.MonSoundSelect.SelectedIndex)
+        Assert.Equal(-1, clock.TuesSoundSelect.SelectedIndex)
+        Assert.Equal("06:30:00 AM", clock.SunTime1.Time)
     End Sub
 
     <Fact>
