@@ -1,7 +1,4 @@
 Option Strict Off
-Imports Un4seen.Bass
-Imports System.Net.Mail
-
 
 Namespace DailyAlarmClock
 Partial Public Class CALRODOR
@@ -34,7 +31,7 @@ Partial Public Class CALRODOR
                 If (SunAlarmCheck1.Checked And ((SunTime1.AMPM = "AM" And ((SunTime1.Hours <> 12 And SunTime1.Hours = TimeOfDay.Hour) Or (TimeOfDay.Hour = 0 And SunTime1.Hours = 12))) Or (SunTime1.AMPM = "PM" And min(23, 12 + SunTime1.Hours Mod 12) = TimeOfDay.Hour)) And SunTime1.Minutes = TimeOfDay.Minute And SunTime1.Seconds = TimeOfDay.Second) _
                 Or (SunAlarmCheck2.Checked And ((SunTime2.AMPM = "AM" And ((SunTime2.Hours <> 12 And SunTime2.Hours = TimeOfDay.Hour) Or (TimeOfDay.Hour = 0 And SunTime2.Hours = 12))) Or (SunTime2.AMPM = "PM" And min(23, 12 + SunTime2.Hours Mod 12) = TimeOfDay.Hour)) And SunTime2.Minutes = TimeOfDay.Minute And SunTime2.Seconds = TimeOfDay.Second) Then
                     'If one fires off, play that one
-                    SoundAlarm(SunAudioCheck.Checked And SunAudioCheck.Enabled, SunAudioText.Text, SunCdCheck.Checked And SunCdCheck.Enabled, Convert.ToInt32(SunCdTrack.Value), SunFileCheck.Checked And SunFileCheck.Enabled, SunFileText.Text, SunSoundCheck.Checked And SunSoundCheck.Enabled, SunSoundSelect.SelectedIndex)
+                    SoundAlarm(SunAudioCheck.Checked And SunAudioCheck.Enabled, SunAudioText.Text, SunCdCheck.Checked And SunCdCheck.Enabled, SunCdTrack.Value, SunFileCheck.Checked And SunFileCheck.Enabled, SunFileText.Text, SunSoundCheck.Checked And SunSoundCheck.Enabled, SunSoundSelect.SelectedIndex)
                     ' Leaving here skips the extra-time list, so an extra time equal to a fired
                     ' fixed time plays once, not twice.
                     Exit Sub
@@ -46,7 +43,7 @@ Partial Public Class CALRODOR
                 If (MonAlarmCheck1.Checked And ((MonTime1.AMPM = "AM" And ((MonTime1.Hours <> 12 And MonTime1.Hours = TimeOfDay.Hour) Or (TimeOfDay.Hour = 0 And MonTime1.Hours = 12))) Or (MonTime1.AMPM = "PM" And min(23, 12 + MonTime1.Hours Mod 12) = TimeOfDay.Hour)) And MonTime1.Minutes = TimeOfDay.Minute And MonTime1.Seconds = TimeOfDay.Second) _
                 Or (MonAlarmCheck2.Checked And ((MonTime2.AMPM = "AM" And ((MonTime2.Hours <> 12 And MonTime2.Hours = TimeOfDay.Hour) Or (TimeOfDay.Hour = 0 And MonTime2.Hours = 12))) Or (MonTime2.AMPM = "PM" And min(23, 12 + MonTime2.Hours Mod 12) = TimeOfDay.Hour)) And MonTime2.Minutes = TimeOfDay.Minute And MonTime2.Seconds = TimeOfDay.Second) Then
                     'If one fires off, play that one
-                    SoundAlarm(MonAudioCheck.Checked And MonAudioCheck.Enabled, MonAudioText.Text, MonCdCheck.Checked And MonCdCheck.Enabled, Convert.ToInt32(MonCdTrack.Value), MonFileCheck.Checked And MonFileCheck.Enabled, MonFileText.Text, MonSoundCheck.Checked And MonSoundCheck.Enabled, MonSoundSelect.SelectedIndex)
+                    SoundAlarm(MonAudioCheck.Checked And MonAudioCheck.Enabled, MonAudioText.Text, MonCdCheck.Checked And MonCdCheck.Enabled, MonCdTrack.Value, MonFileCheck.Checked And MonFileCheck.Enabled, MonFileText.Text, MonSoundCheck.Checked And MonSoundCheck.Enabled, MonSoundSelect.SelectedIndex)
                     Exit Sub
                 End If
             Case DayOfWeek.Tuesday
@@ -56,7 +53,7 @@ Partial Public Class CALRODOR
                 If (TuesAlarmCheck1.Checked And ((TuesTime1.AMPM = "AM" And ((TuesTime1.Hours <> 12 And TuesTime1.Hours = TimeOfDay.Hour) Or (TimeOfDay.Hour = 0 And TuesTime1.Hours = 12))) Or (TuesTime1.AMPM = "PM" And min(23, 12 + TuesTime1.Hours Mod 12) = TimeOfDay.Hour)) And TuesTime1.Minutes = TimeOfDay.Minute And TuesTime1.Seconds = TimeOfDay.Second) _
                 Or (TuesAlarmCheck2.Checked And ((TuesTime2.AMPM = "AM" And ((TuesTime2.Hours <> 12 And TuesTime2.Hours = TimeOfDay.Hour) Or (TimeOfDay.Hour = 0 And TuesTime2.Hours = 12))) Or (TuesTime2.AMPM = "PM" And min(23, 12 + TuesTime2.Hours Mod 12) = TimeOfDay.Hour)) And TuesTime2.Minutes = TimeOfDay.Minute And TuesTime2.Seconds = TimeOfDay.Second) Then
                     'If one fires off, play that one
-                    SoundAlarm(TuesAudioCheck.Checked And TuesAudioCheck.Enabled, TuesAudioText.Text, TuesCdCheck.Checked And TuesCdCheck.Enabled, Convert.ToInt32(TuesCdTrack.Value), TuesFileCheck.Checked And TuesFileCheck.Enabled, TuesFileText.Text, TuesSoundCheck.Checked And TuesSoundCheck.Enabled, TuesSoundSelect.SelectedIndex)
+                    SoundAlarm(TuesAudioCheck.Checked And TuesAudioCheck.Enabled, TuesAudioText.Text, TuesCdCheck.Checked And TuesCdCheck.Enabled, TuesCdTrack.Value, TuesFileCheck.Checked And TuesFileCheck.Enabled, TuesFileText.Text, TuesSoundCheck.Checked And TuesSoundCheck.Enabled, TuesSoundSelect.SelectedIndex)
                     Exit Sub
                 End If
             Case DayOfWeek.Wednesday
@@ -66,7 +63,7 @@ Partial Public Class CALRODOR
                 If (WedAlarmCheck1.Checked And ((WedTime1.AMPM = "AM" And ((WedTime1.Hours <> 12 And WedTime1.Hours = TimeOfDay.Hour) Or (TimeOfDay.Hour = 0 And WedTime1.Hours = 12))) Or (WedTime1.AMPM = "PM" And min(23, 12 + WedTime1.Hours Mod 12) = TimeOfDay.Hour)) And WedTime1.Minutes = TimeOfDay.Minute And WedTime1.Seconds = TimeOfDay.Second) _
                 Or (WedAlarmCheck2.Checked And ((WedTime2.AMPM = "AM" And ((WedTime2.Hours <> 12 And WedTime2.Hours = TimeOfDay.Hour) Or (TimeOfDay.Hour = 0 And WedTime2.Hours = 12))) Or (WedTime2.AMPM = "PM" And min(23, 12 + WedTime2.Hours Mod 12) = TimeOfDay.Hour)) And WedTime2.Minutes = TimeOfDay.Minute And WedTime2.Seconds = TimeOfDay.Second) Then
                     'If one fires off, play that one
-                    SoundAlarm(WedAudioCheck.Checked And WedAudioCheck.Enabled, WedAudioText.Text, WedCdCheck.Checked And WedCdCheck.Enabled, Convert.ToInt32(WedCdTrack.Value), WedFileCheck.Checked And WedFileCheck.Enabled, WedFileText.Text, WedSoundCheck.Checked And WedSoundCheck.Enabled, WedSoundSelect.SelectedIndex)
+                    SoundAlarm(WedAudioCheck.Checked And WedAudioCheck.Enabled, WedAudioText.Text, WedCdCheck.Checked And WedCdCheck.Enabled, WedCdTrack.Value, WedFileCheck.Checked And WedFileCheck.Enabled, WedFileText.Text, WedSoundCheck.Checked And WedSoundCheck.Enabled, WedSoundSelect.SelectedIndex)
                     Exit Sub
                 End If
             Case DayOfWeek.Thursday
@@ -76,7 +73,7 @@ Partial Public Class CALRODOR
                 If (ThursAlarmCheck1.Checked And ((ThursTime1.AMPM = "AM" And ((ThursTime1.Hours <> 12 And ThursTime1.Hours = TimeOfDay.Hour) Or (TimeOfDay.Hour = 0 And ThursTime1.Hours = 12))) Or (ThursTime1.AMPM = "PM" And min(23, 12 + ThursTime1.Hours Mod 12) = TimeOfDay.Hour)) And ThursTime1.Minutes = TimeOfDay.Minute And ThursTime1.Seconds = TimeOfDay.Second) _
                 Or (ThursAlarmCheck2.Checked And ((ThursTime2.AMPM = "AM" And ((ThursTime2.Hours <> 12 And ThursTime2.Hours = TimeOfDay.Hour) Or (TimeOfDay.Hour = 0 And ThursTime2.Hours = 12))) Or (ThursTime2.AMPM = "PM" And min(23, 12 + ThursTime2.Hours Mod 12) = TimeOfDay.Hour)) And ThursTime2.Minutes = TimeOfDay.Minute And ThursTime2.Seconds = TimeOfDay.Second) Then
                     'If one fires off, play that one
-                    SoundAlarm(ThursAudioCheck.Checked And ThursAudioCheck.Enabled, ThursAudioText.Text, ThursCdCheck.Checked And ThursCdCheck.Enabled, Convert.ToInt32(ThursCdTrack.Value), ThursFileCheck.Checked And ThursFileCheck.Enabled, ThursFileText.Text, ThursSoundCheck.Checked And ThursSoundCheck.Enabled, ThursSoundSelect.SelectedIndex)
+                    SoundAlarm(ThursAudioCheck.Checked And ThursAudioCheck.Enabled, ThursAudioText.Text, ThursCdCheck.Checked And ThursCdCheck.Enabled, ThursCdTrack.Value, ThursFileCheck.Checked And ThursFileCheck.Enabled, ThursFileText.Text, ThursSoundCheck.Checked And ThursSoundCheck.Enabled, ThursSoundSelect.SelectedIndex)
                     Exit Sub
                 End If
             Case DayOfWeek.Friday
@@ -86,7 +83,7 @@ Partial Public Class CALRODOR
                 If (FriAlarmCheck1.Checked And ((FriTime1.AMPM = "AM" And ((FriTime1.Hours <> 12 And FriTime1.Hours = TimeOfDay.Hour) Or (TimeOfDay.Hour = 0 And FriTime1.Hours = 12))) Or (FriTime1.AMPM = "PM" And min(23, 12 + FriTime1.Hours Mod 12) = TimeOfDay.Hour)) And FriTime1.Minutes = TimeOfDay.Minute And FriTime1.Seconds = TimeOfDay.Second) _
                 Or (FriAlarmCheck2.Checked And ((FriTime2.AMPM = "AM" And ((FriTime2.Hours <> 12 And FriTime2.Hours = TimeOfDay.Hour) Or (TimeOfDay.Hour = 0 And FriTime2.Hours = 12))) Or (FriTime2.AMPM = "PM" And min(23, 12 + FriTime2.Hours Mod 12) = TimeOfDay.Hour)) And FriTime2.Minutes = TimeOfDay.Minute And FriTime2.Seconds = TimeOfDay.Second) Then
                     'If one fires off, play that one
-                    SoundAlarm(FriAudioCheck.Checked And FriAudioCheck.Enabled, FriAudioText.Text, FriCdCheck.Checked And FriCdCheck.Enabled, Convert.ToInt32(FriCdTrack.Value), FriFileCheck.Checked And FriFileCheck.Enabled, FriFileText.Text, FriSoundCheck.Checked And FriSoundCheck.Enabled, FriSoundSelect.SelectedIndex)
+                    SoundAlarm(FriAudioCheck.Checked And FriAudioCheck.Enabled, FriAudioText.Text, FriCdCheck.Checked And FriCdCheck.Enabled, FriCdTrack.Value, FriFileCheck.Checked And FriFileCheck.Enabled, FriFileText.Text, FriSoundCheck.Checked And FriSoundCheck.Enabled, FriSoundSelect.SelectedIndex)
                     Exit Sub
                 End If
             Case DayOfWeek.Saturday
@@ -96,7 +93,7 @@ Partial Public Class CALRODOR
                 If (SatAlarmCheck1.Checked And ((SatTime1.AMPM = "AM" And ((SatTime1.Hours <> 12 And SatTime1.Hours = TimeOfDay.Hour) Or (TimeOfDay.Hour = 0 And SatTime1.Hours = 12))) Or (SatTime1.AMPM = "PM" And min(23, 12 + SatTime1.Hours Mod 12) = TimeOfDay.Hour)) And SatTime1.Minutes = TimeOfDay.Minute And SatTime1.Seconds = TimeOfDay.Second) _
                 Or (SatAlarmCheck2.Checked And ((SatTime2.AMPM = "AM" And ((SatTime2.Hours <> 12 And SatTime2.Hours = TimeOfDay.Hour) Or (TimeOfDay.Hour = 0 And SatTime2.Hours = 12))) Or (SatTime2.AMPM = "PM" And min(23, 12 + SatTime2.Hours Mod 12) = TimeOfDay.Hour)) And SatTime2.Minutes = TimeOfDay.Minute And SatTime2.Seconds = TimeOfDay.Second) Then
                     'If one fires off, play that one
-                    SoundAlarm(SatAudioCheck.Checked And SatAudioCheck.Enabled, SatAudioText.Text, SatCdCheck.Checked And SatCdCheck.Enabled, Convert.ToInt32(SatCdTrack.Value), SatFileCheck.Checked And SatFileCheck.Enabled, SatFileText.Text, SatSoundCheck.Checked And SatSoundCheck.Enabled, SatSoundSelect.SelectedIndex)
+                    SoundAlarm(SatAudioCheck.Checked And SatAudioCheck.Enabled, SatAudioText.Text, SatCdCheck.Checked And SatCdCheck.Enabled, SatCdTrack.Value, SatFileCheck.Checked And SatFileCheck.Enabled, SatFileText.Text, SatSoundCheck.Checked And SatSoundCheck.Enabled, SatSoundSelect.SelectedIndex)
                     Exit Sub
                 End If
             Case Else
@@ -151,19 +148,19 @@ Partial Public Class CALRODOR
                         Case DayOfWeek.Sunday
                             ' As in the fixed-time branches, each sound source counts only when
                             ' its box is both checked and enabled.
-                            SoundAlarm(SunAudioCheck.Checked And SunAudioCheck.Enabled, SunAudioText.Text, SunCdCheck.Checked And SunCdCheck.Enabled, Convert.ToInt32(SunCdTrack.Value), SunFileCheck.Checked And SunFileCheck.Enabled, SunFileText.Text, SunSoundCheck.Checked And SunSoundCheck.Enabled, SunSoundSelect.SelectedIndex)
+                            SoundAlarm(SunAudioCheck.Checked And SunAudioCheck.Enabled, SunAudioText.Text, SunCdCheck.Checked And SunCdCheck.Enabled, SunCdTrack.Value, SunFileCheck.Checked And SunFileCheck.Enabled, SunFileText.Text, SunSoundCheck.Checked And SunSoundCheck.Enabled, SunSoundSelect.SelectedIndex)
                         Case DayOfWeek.Monday
-                            SoundAlarm(MonAudioCheck.Checked And MonAudioCheck.Enabled, MonAudioText.Text, MonCdCheck.Checked And MonCdCheck.Enabled, Convert.ToInt32(MonCdTrack.Value), MonFileCheck.Checked And MonFileCheck.Enabled, MonFileText.Text, MonSoundCheck.Checked And MonSoundCheck.Enabled, MonSoundSelect.SelectedIndex)
+                            SoundAlarm(MonAudioCheck.Checked And MonAudioCheck.Enabled, MonAudioText.Text, MonCdCheck.Checked And MonCdCheck.Enabled, MonCdTrack.Value, MonFileCheck.Checked And MonFileCheck.Enabled, MonFileText.Text, MonSoundCheck.Checked And MonSoundCheck.Enabled, MonSoundSelect.SelectedIndex)
                         Case DayOfWeek.Tuesday
-                            SoundAlarm(TuesAudioCheck.Checked And TuesAudioCheck.Enabled, TuesAudioText.Text, TuesCdCheck.Checked And TuesCdCheck.Enabled, Convert.ToInt32(TuesCdTrack.Value), TuesFileCheck.Checked And TuesFileCheck.Enabled, TuesFileText.Text, TuesSoundCheck.Checked And TuesSoundCheck.Enabled, TuesSoundSelect.SelectedIndex)
+                            SoundAlarm(TuesAudioCheck.Checked And TuesAudioCheck.Enabled, TuesAudioText.Text, TuesCdCheck.Checked And TuesCdCheck.Enabled, TuesCdTrack.Value, TuesFileCheck.Checked And TuesFileCheck.Enabled, TuesFileText.Text, TuesSoundCheck.Checked And TuesSoundCheck.Enabled, TuesSoundSelect.SelectedIndex)
                         Case DayOfWeek.Wednesday
-                            SoundAlarm(WedAudioCheck.Checked And WedAudioCheck.Enabled, WedAudioText.Text, WedCdCheck.Checked And WedCdCheck.Enabled, Convert.ToInt32(WedCdTrack.Value), WedFileCheck.Checked And WedFileCheck.Enabled, WedFileText.Text, WedSoundCheck.Checked And WedSoundCheck.Enabled, WedSoundSelect.SelectedIndex)
+                            SoundAlarm(WedAudioCheck.Checked And WedAudioCheck.Enabled, WedAudioText.Text, WedCdCheck.Checked And WedCdCheck.Enabled, WedCdTrack.Value, WedFileCheck.Checked And WedFileCheck.Enabled, WedFileText.Text, WedSoundCheck.Checked And WedSoundCheck.Enabled, WedSoundSelect.SelectedIndex)
                         Case DayOfWeek.Thursday
-                            SoundAlarm(ThursAudioCheck.Checked And ThursAudioCheck.Enabled, ThursAudioText.Text, ThursCdCheck.Checked And ThursCdCheck.Enabled, Convert.ToInt32(ThursCdTrack.Value), ThursFileCheck.Checked And ThursFileCheck.Enabled, ThursFileText.Text, ThursSoundCheck.Checked And ThursSoundCheck.Enabled, ThursSoundSelect.SelectedIndex)
+                            SoundAlarm(ThursAudioCheck.Checked And ThursAudioCheck.Enabled, ThursAudioText.Text, ThursCdCheck.Checked And ThursCdCheck.Enabled, ThursCdTrack.Value, ThursFileCheck.Checked And ThursFileCheck.Enabled, ThursFileText.Text, ThursSoundCheck.Checked And ThursSoundCheck.Enabled, ThursSoundSelect.SelectedIndex)
                         Case DayOfWeek.Friday
-                            SoundAlarm(FriAudioCheck.Checked And FriAudioCheck.Enabled, FriAudioText.Text, FriCdCheck.Checked And FriCdCheck.Enabled, Convert.ToInt32(FriCdTrack.Value), FriFileCheck.Checked And FriFileCheck.Enabled, FriFileText.Text, FriSoundCheck.Checked And FriSoundCheck.Enabled, FriSoundSelect.SelectedIndex)
+                            SoundAlarm(FriAudioCheck.Checked And FriAudioCheck.Enabled, FriAudioText.Text, FriCdCheck.Checked And FriCdCheck.Enabled, FriCdTrack.Value, FriFileCheck.Checked And FriFileCheck.Enabled, FriFileText.Text, FriSoundCheck.Checked And FriSoundCheck.Enabled, FriSoundSelect.SelectedIndex)
                         Case DayOfWeek.Saturday
-                            SoundAlarm(SatAudioCheck.Checked And SatAudioCheck.Enabled, SatAudioText.Text, SatCdCheck.Checked And SatCdCheck.Enabled, Convert.ToInt32(SatCdTrack.Value), SatFileCheck.Checked And SatFileCheck.Enabled, SatFileText.Text, SatSoundCheck.Checked And SatSoundCheck.Enabled, SatSoundSelect.SelectedIndex)
+                            SoundAlarm(SatAudioCheck.Checked And SatAudioCheck.Enabled, SatAudioText.Text, SatCdCheck.Checked And SatCdCheck.Enabled, SatCdTrack.Value, SatFileCheck.Checked And SatFileCheck.Enabled, SatFileText.Text, SatSoundCheck.Checked And SatSoundCheck.Enabled, SatSoundSelect.SelectedIndex)
                         Case Else
                             MsgBox("Daily Alarm Clock can't handle this day")
                             Exit Sub
