@@ -242,9 +242,8 @@ Public Class Alert
         Dim x As Integer
         If DisableSnoozeButton.Visible = True Then
             x = MsgBox("Closing this form will cancel your sleep operation.  Ok?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question, "Cancel Sleep?")
-            ' 6 is the Yes result of MsgBox. DefaultButton2 makes No the default, so a stray Enter
-            ' keeps the snooze.
-            If x = 6 Then
+            ' DefaultButton2 makes No the default, so a stray Enter keeps the snooze.
+            If x = MsgBoxResult.Yes Then
                 Me.Visible = False
                 Me.Close()
                 Return True

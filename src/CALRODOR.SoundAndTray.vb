@@ -203,9 +203,6 @@ Partial Public Class CALRODOR
         For Each tempstrm In strm
             If tempstrm = Nothing Then
                 Return_Value = i
-                If strm((i + 1) Mod strm.Length) = Nothing Then
-                    Exit For
-                End If
                 Exit For
             End If
             i += 1

@@ -115,11 +115,7 @@ Public Class CALRODORTime
     Public Property Hours() As Int32
         Get
             If HourText.Text = "" Or HourText.Text = "False" Then Return 0
-            If HourText.TextLength < 2 Then
-                Return HourText.Text
-            Else
-                Return HourText.Text
-            End If
+            Return HourText.Text
         End Get
         Set(ByVal value As Int32)
             ' Pads to two digits, so 5 becomes "05". TextChanged then clamps the value, so a
@@ -134,11 +130,7 @@ Public Class CALRODORTime
     Public Property Minutes() As Int32
         Get
             If MinuteText.Text = "" Or MinuteText.Text = "False" Then Return 0
-            If MinuteText.TextLength < 2 Then
-                Return MinuteText.Text
-            Else
-                Return MinuteText.Text
-            End If
+            Return MinuteText.Text
         End Get
         Set(ByVal value As Int32)
             Dim tempText As String = value
@@ -151,11 +143,7 @@ Public Class CALRODORTime
     Public Property Seconds() As Int32
         Get
             If SecondText.Text = "" Or SecondText.Text = "False" Then Return 0
-            If SecondText.TextLength < 2 Then
-                Return SecondText.Text
-            Else
-                Return SecondText.Text
-            End If
+            Return SecondText.Text
         End Get
         Set(ByVal value As Int32)
             Dim tempText As String = value
