@@ -6,7 +6,7 @@ Public Class Alert
     ''' The checkbox state is copied to CALRODOR.PassCheck, and Alert_Shown reads it back for the next
     ''' alert.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PassCheck.CheckedChanged
+    Private Sub PassCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PassCheck.CheckedChanged
         'toggle buttons based upon if passcode disable enable
         PassLabel.Visible = PassCheck.Checked
         PassText.Visible = PassCheck.Checked

@@ -66,29 +66,25 @@ Partial Public Class CALRODOR
             SatCdCheck.Enabled = False
             SunCdCheck.Enabled = False
         End If
-        Dim strmString As Integer
-        For Each strmString In strm
-            strmString = 0
-        Next
         RetrieveSettings()
     End Sub
 
     Public Sub SoundAlarm(ByVal AudioOn As Boolean, ByVal AudioFile As String, ByVal CdOn As Boolean, ByVal CdTrack As Integer, ByVal FileOn As Boolean, ByVal FileFile As String, ByVal SoundOn As Boolean, ByVal SoundIndex As Integer)
-        Dim tempnum As Integer = 0
-        Dim return_value As Boolean = False
+        Dim slot As Integer = 0
+        Dim showAlert As Boolean = False
         ' Tag holds the current fade level in slider units. Resetting it to 0 makes a fade start
         ' from silence.
         VolumeSlider.Tag = 0
 
         If AudioOn And AudioFile.Length > 0 Then
-            tempnum = Create_Sound_Stream()
+            slot = Create_Sound_Stream()
             ' BASS_SAMPLE_LOOP repeats the stream until it is stopped, so the alarm keeps
             ' sounding. A handle of 0 means the file did not open.
-            strm(tempnum) = Bass.BASS_StreamCreateFile(AudioFile, 0, 0, BASSFlag.BASS_SAMPLE_LOOP)
+            strm(slot) = Bass.BASS_StreamCreateFile(AudioFile, 0, 0, BASSFlag.BASS_SAMPLE_LOOP)
             ' This is set before the handle is checked, so the alert still appears when the file
             ' fails to open.
-            return_value = True
-            If strm(tempnum) = Nothing Then
+            showAlert = True
+            If strm(slot) = Nothing Then
                 MsgBox("Not A Valid Audio File!", MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical Or MsgBoxStyle.ApplicationModal)
             End If
         End If
@@ -96,12 +92,12 @@ Partial Public Class CALRODOR
         ' The CD track selector is 1-based and BASS tracks are 0-based, so track 1 opens index 0
         ' on drive 0.
         If CdOn And CdTrack > 0 Then
-            tempnum = Create_Sound_Stream()
-            strm(tempnum) = BassCd.BASS_CD_StreamCreate(0, CdTrack - 1, BASSFlag.BASS_SAMPLE_LOOP)
-            return_value = True
+            slot = Create_Sound_Stream()
+            strm(slot) = BassCd.BASS_CD_StreamCreate(0, CdTrack - 1, BASSFlag.BASS_SAMPLE_LOOP)
+            showAlert = True
         End If
 
-        ' Opening a file never sets return_value. A file-only alarm shows no alert and plays no
+        ' Opening a file never sets showAlert. A file-only alarm shows no alert and plays no
         ' fade.
         If FileOn And FileFile.Length > 0 Then
             Desktop.Open(FileFile)
@@ -110,15 +106,15 @@ Partial Public Class CALRODOR
         ' SelectedIndex is -1 when nothing is chosen. The upper bound keeps the index inside
         ' SoundFiles.
         If SoundOn And SoundIndex >= 0 And SoundIndex < SoundFiles.Length Then
-            return_value = True
-            tempnum = Create_Sound_Stream()
-            strm(tempnum) = Bass.BASS_StreamCreateFile(Application.StartupPath & "\\Sounds\\" & SoundFiles(SoundIndex), 0, 0, BASSFlag.BASS_SAMPLE_LOOP)
-            If strm(tempnum) = Nothing Then
+            showAlert = True
+            slot = Create_Sound_Stream()
+            strm(slot) = Bass.BASS_StreamCreateFile(Application.StartupPath & "\\Sounds\\" & SoundFiles(SoundIndex), 0, 0, BASSFlag.BASS_SAMPLE_LOOP)
+            If strm(slot) = Nothing Then
                 MsgBox("Not A Valid Audio File!", MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical Or MsgBoxStyle.ApplicationModal)
             End If
         End If
 
-        If return_value Then
+        If showAlert Then
 
             Dim tempstrm As Integer
 
@@ -251,7 +247,7 @@ Partial Public Class CALRODOR
     ''' This is wired to MouseMove, so it restores the window when the pointer moves over the icon
     ''' with the left button held.
     ''' </summary>
-    Private Sub tray_click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrayIcon.MouseMove
+    Private Sub TrayIcon_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrayIcon.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Show_Form()
             If Alert.Visible Then Alert.BringToFront()
@@ -282,32 +278,32 @@ Partial Public Class CALRODOR
     End Sub
 
     ''' <summary>
-    ''' The sender is matched to its day by comparing hash codes with each Add button. catcher and
+    ''' The sender is matched to its day by comparing hash codes with each Add button. times and
     ''' newtime are untyped, so Items.Add and the CALRODORTime members are resolved at run time.
     ''' </summary>
     Private Sub AddTime_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TuesAddTime.Click, WedAddTime.Click, ThursAddTime.Click, FriAddTime.Click, SatAddTime.Click, SunAddTime.Click, MonAddTime.Click
-        Dim tempobj = sender.GetHashCode
-        Dim newtime, catcher
-        If tempobj = MonAddTime.GetHashCode Then
-            catcher = MonTimes
+        Dim callerHash = sender.GetHashCode
+        Dim newtime, times
+        If callerHash = MonAddTime.GetHashCode Then
+            times = MonTimes
             newtime = MonNewTime
-        ElseIf tempobj = TuesAddTime.GetHashCode Then
-            catcher = TuesTimes
+        ElseIf callerHash = TuesAddTime.GetHashCode Then
+            times = TuesTimes
             newtime = TuesNewTime
-        ElseIf tempobj = WedAddTime.GetHashCode Then
-            catcher = WedTimes
+        ElseIf callerHash = WedAddTime.GetHashCode Then
+            times = WedTimes
             newtime = WedNewTime
-        ElseIf tempobj = ThursAddTime.GetHashCode Then
-            catcher = ThursTimes
+        ElseIf callerHash = ThursAddTime.GetHashCode Then
+            times = ThursTimes
             newtime = ThursNewTime
-        ElseIf tempobj = FriAddTime.GetHashCode Then
-            catcher = FriTimes
+        ElseIf callerHash = FriAddTime.GetHashCode Then
+            times = FriTimes
             newtime = FriNewTime
-        ElseIf tempobj = SatAddTime.GetHashCode Then
-            catcher = SatTimes
+        ElseIf callerHash = SatAddTime.GetHashCode Then
+            times = SatTimes
             newtime = SatNewTime
-        ElseIf tempobj = SunAddTime.GetHashCode Then
-            catcher = SunTimes
+        ElseIf callerHash = SunAddTime.GetHashCode Then
+            times = SunTimes
             newtime = SunNewTime
         Else
             MsgBox("Unknown Button Caller", MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical Or MsgBoxStyle.ApplicationModal)
@@ -315,7 +311,7 @@ Partial Public Class CALRODOR
         End If
         ' The picker's time is added as shown, with no duplicate check. The picker is then reset
         ' to 07:00:00 AM ready for the next entry.
-        catcher.Items.Add(newtime.time)
+        times.Items.Add(newtime.time)
         newtime.Hours = "07"
         newtime.Minutes = "00"
         newtime.Seconds = "00"
@@ -326,29 +322,29 @@ Partial Public Class CALRODOR
     ''' The sender is matched to its day's time list the same way as in AddTime_Click.
     ''' </summary>
     Private Sub DelTime_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TuesDelTime.Click, WedDelTime.Click, ThursDelTime.Click, FriDelTime.Click, SatDelTime.Click, MonDelTime.Click, SunDelTime.Click
-        Dim tempobj = sender.GetHashCode
-        Dim catcher
-        If tempobj = MonDelTime.GetHashCode Then
-            catcher = MonTimes
-        ElseIf tempobj = TuesDelTime.GetHashCode Then
-            catcher = TuesTimes
-        ElseIf tempobj = WedDelTime.GetHashCode Then
-            catcher = WedTimes
-        ElseIf tempobj = ThursDelTime.GetHashCode Then
-            catcher = ThursTimes
-        ElseIf tempobj = FriDelTime.GetHashCode Then
-            catcher = FriTimes
-        ElseIf tempobj = SatDelTime.GetHashCode Then
-            catcher = SatTimes
-        ElseIf tempobj = SunDelTime.GetHashCode Then
-            catcher = SunTimes
+        Dim callerHash = sender.GetHashCode
+        Dim times
+        If callerHash = MonDelTime.GetHashCode Then
+            times = MonTimes
+        ElseIf callerHash = TuesDelTime.GetHashCode Then
+            times = TuesTimes
+        ElseIf callerHash = WedDelTime.GetHashCode Then
+            times = WedTimes
+        ElseIf callerHash = ThursDelTime.GetHashCode Then
+            times = ThursTimes
+        ElseIf callerHash = FriDelTime.GetHashCode Then
+            times = FriTimes
+        ElseIf callerHash = SatDelTime.GetHashCode Then
+            times = SatTimes
+        ElseIf callerHash = SunDelTime.GetHashCode Then
+            times = SunTimes
         Else
             MsgBox("Unknown Button Caller", MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical Or MsgBoxStyle.ApplicationModal)
             Exit Sub
         End If
         ' SelectedIndex is -1 when nothing is selected. RemoveAt would throw on that value.
-        If catcher.SelectedIndex >= 0 Then
-            catcher.Items.RemoveAt(catcher.SelectedIndex)
+        If times.SelectedIndex >= 0 Then
+            times.Items.RemoveAt(times.SelectedIndex)
         End If
     End Sub
 
