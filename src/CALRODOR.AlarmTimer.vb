@@ -2,8 +2,6 @@ Option Strict Off
 
 Namespace DailyAlarmClock
 Partial Public Class CALRODOR
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Runs on every timer tick. An alarm fires only if a tick lands inside its exact second,
     ''' because hours, minutes and seconds must all match. Today's two fixed time boxes are checked

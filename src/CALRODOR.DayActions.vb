@@ -1,7 +1,5 @@
 Namespace DailyAlarmClock
 Partial Public Class CALRODOR
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Lets the user pick an audio file for the day whose audio browse button was clicked.
     ''' </summary>

@@ -3,8 +3,6 @@ Imports Un4seen.Bass.AddOn.Cd
 
 Namespace DailyAlarmClock
 Partial Public Class CALRODOR
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Activating the main form would otherwise cover an open alert window.
     ''' </summary>

@@ -1,7 +1,5 @@
 Namespace DailyAlarmClock
 Partial Class CALRODOR
-    Inherits System.Windows.Forms.Form
-
     Friend WithEvents SatAlarmCheck1 As System.Windows.Forms.CheckBox
     Friend WithEvents GroupBox21 As System.Windows.Forms.GroupBox
     Friend WithEvents SunFileBrowseButton As System.Windows.Forms.Button

@@ -1,7 +1,5 @@
 Namespace DailyAlarmClock
 Partial Class CALRODOR
-    Inherits System.Windows.Forms.Form
-
     Friend WithEvents ThursFileBrowseButton As System.Windows.Forms.Button
     Friend WithEvents ThursAudioBrowseButton As System.Windows.Forms.Button
     Friend WithEvents ThursCdLabel As System.Windows.Forms.Label

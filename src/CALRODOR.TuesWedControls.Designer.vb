@@ -1,7 +1,5 @@
 Namespace DailyAlarmClock
 Partial Class CALRODOR
-    Inherits System.Windows.Forms.Form
-
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
     Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
