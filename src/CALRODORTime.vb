@@ -22,7 +22,6 @@ Public Class CALRODORTime
                 If HourText.Text < 12 Then
                     ' "07" + 1 gives 8, shown as "8" until LostFocus pads it.
                     HourText.Text = HourText.Text + 1
-                Else
                 End If
             End If
         ElseIf e.KeyCode = System.Windows.Forms.Keys.Down Then
@@ -33,7 +32,6 @@ Public Class CALRODORTime
             Else
                 If HourText.Text > 1 Then
                     HourText.Text = HourText.Text - 1
-                Else
                 End If
             End If
         End If
@@ -47,7 +45,6 @@ Public Class CALRODORTime
             Else
                 If MinuteText.Text < 59 Then
                     MinuteText.Text = MinuteText.Text + 1
-                Else
                 End If
             End If
         ElseIf e.KeyCode = System.Windows.Forms.Keys.Down Then
@@ -57,7 +54,6 @@ Public Class CALRODORTime
             Else
                 If MinuteText.Text > 0 Then
                     MinuteText.Text = MinuteText.Text - 1
-                Else
                 End If
             End If
         End If
@@ -71,7 +67,6 @@ Public Class CALRODORTime
             Else
                 If SecondText.Text < 59 Then
                     SecondText.Text = SecondText.Text + 1
-                Else
                 End If
             End If
         ElseIf e.KeyCode = System.Windows.Forms.Keys.Down Then
@@ -81,7 +76,6 @@ Public Class CALRODORTime
             Else
                 If SecondText.Text > 0 Then
                     SecondText.Text = SecondText.Text - 1
-                Else
                 End If
             End If
         End If

@@ -360,11 +360,10 @@ Module Ini_Handler
     ''' nesting does.
     ''' </summary>
     Public Sub WriteSettings()
-        ' The writer is typed As Object, so every call below is late-bound. That is why the
-        ' lower-case member names compile. It is also why Boolean and Integer arguments reach
-        ' WriteElementString as strings converted at run time: True becomes "True", which is
-        ' exactly what RetrieveSettings compares against. Passing Nothing as the encoding makes
-        ' XmlTextWriter use UTF-8.
+        ' The writer is typed As Object, so every call below is late-bound, and Boolean and
+        ' Integer arguments reach WriteElementString as strings converted at run time: True
+        ' becomes "True", which is exactly what RetrieveSettings compares against. Passing Nothing
+        ' as the encoding makes XmlTextWriter use UTF-8.
         Dim writer As Object = New XmlTextWriter(Application.StartupPath + "\\settings.xml", Nothing)
         Dim ddl_time As String
         With writer
